@@ -255,7 +255,7 @@ Public Class ARPList
                 If str.Length = 0 Then str = CStr(0)
                 ' When StopMeFlg is true for this MAC and the stored state is 0, the state is read
                 ' as 9.
-                If MainModule.m_DataGridViewForm.StopMeFlg(ARPItem.MAC) And rowlist.Item(8) = 0 Then str = CStr(9)
+                If MainModule.m_DataGridViewForm.StopMeFlg(ARPItem.MAC) And str = 0 Then str = CStr(9)
                 ARPItem.AllowFlg = CType(CInt(str), ARPItem.AllowState)
                 ' A repeated MAC in the file is added a second time. Lookups by key then find only
                 ' the first entry.

@@ -22,6 +22,6 @@ Public Class SetLicenseForm
 
     Private Sub GetLicenseBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetLicenseBtn.Click
         ' Opened modally, so this dialog stays open behind it.
-        frmHelpSerial.ShowDialog()
+        FrmHelpInquiry.ShowDialog()
     End Sub
 End Class

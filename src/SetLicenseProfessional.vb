@@ -18,7 +18,7 @@ Public Class SetLicenseProfessional
     End Sub
 
     Private Sub BtnGetLicense_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGetLicense.Click
-        frmHelpSerial.ShowDialog()
+        FrmHelpInquiry.ShowDialog()
     End Sub
 
     Private Sub BtnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClose.Click

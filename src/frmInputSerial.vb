@@ -27,7 +27,7 @@ Public Class frmInputSerial
     Private Sub BtnGetSerial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGetSerial.Click
         ' Hidden during help, then closed, so the user never returns here.
         Me.Visible = False
-        frmHelpSerial.ShowDialog()
+        FrmHelpInquiry.ShowDialog()
         Me.Close()
 
     End Sub

@@ -1,0 +1,27 @@
+Public Class ARPListTests
+    Inherits AppTest
+
+    <Fact>
+    Public Sub CsvQuotesCommasAndJapaneseSurviveAReadAndWrite()
+        Dim csv As String = """AA:BB:CC:00:00:01"",""10.9.0.5"",""pc-a"",""2026/12/01 10:00:00"",""2026/11/30 09:00:00""," &
+                             """山田 """"太郎"""", 本社"","""",""a,b@example.jp"",""1""" & vbCrLf
+        File.WriteAllText(CsvPath(), csv, System.Text.Encoding.GetEncoding("Shift_JIS"))
+        m_ARPList.ReadCSV()
+        Dim item = m_ARPList.GetARPItem("AA:BB:CC:00:00:01")
+        Assert.Equal({"山田 ""太郎"", 本社", "", "a,b@example.jp"}, {item.UserName, item.TelNo, item.MailAddress})
+        Assert.Equal(ARPItem.AllowState.ALLOWED_TEMPORARY, item.AllowFlg)
+        m_ARPList.WriteCSV()
+        Assert.Equal(csv, CsvText())
+    End Sub
+
+    <Fact>
+    Public Sub ShortRowsAndAnEmptyStateAreReadAsEmptyAndNotAllowed()
+        File.WriteAllText(CsvPath(), """AA:BB:CC:00:00:01"",""10.9.0.5""" & vbCrLf &
+                                     """AA:BB:CC:00:00:02"",""10.9.0.6"",""pc-b"","""","""","""","""","""",""""" & vbCrLf)
+        m_ARPList.ReadCSV()
+        Dim items = m_ARPList.GetArpList().Cast(Of ARPItem).ToList()
+        Assert.Equal({"AA:BB:CC:00:00:01", "AA:BB:CC:00:00:02"}, items.Select(Function(i) i.MAC))
+        Assert.Equal("", items(0).HostName)
+        Assert.All(items, Sub(i) Assert.Equal(ARPItem.AllowState.NOT_ALLOWED, i.AllowFlg))
+    End Sub
+End Class
