@@ -46,6 +46,7 @@ Partial Class DataGridViewForm
         Me.ColMailAddress = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.ColAllowFlg = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.NotifyIcon = New System.Windows.Forms.NotifyIcon(Me.components)
+        Me.WatchTimer = New System.Windows.Forms.Timer(Me.components)
         Me.MenuStrip.SuspendLayout()
         CType(Me.DgvARPList, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -204,6 +205,10 @@ Partial Class DataGridViewForm
         Me.NotifyIcon.Text = "イントラ番人"
         Me.NotifyIcon.Visible = True
         '
+        'WatchTimer
+        '
+        Me.WatchTimer.Interval = 60000
+        '
         'DataGridViewForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
@@ -247,4 +252,5 @@ Partial Class DataGridViewForm
     Friend WithEvents ColMailAddress As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ColAllowFlg As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents NotifyIcon As System.Windows.Forms.NotifyIcon
+    Friend WithEvents WatchTimer As System.Windows.Forms.Timer
 End Class

@@ -1,7 +1,15 @@
 Public Class DataGridViewForm
 
+    Private watcher As New WatchPC
+
     Private Sub DataGridViewForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.RefreshGrid()
+        ' 開いた時に1回、その後は1分ごとに LAN を監視する
+        watcher.Watch()
+        Me.WatchTimer.Start()
+    End Sub
+
+    Private Sub WatchTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles WatchTimer.Tick
+        watcher.Watch()
     End Sub
 
     ''' <summary>

@@ -14,14 +14,16 @@ Public Class ARPListTests
         Assert.Equal(csv, CsvText())
     End Sub
 
+    ' 足りない列は空、空の許可欄は許可しない、このパソコン自身の 0 は許可する として読む
     <Fact>
-    Public Sub ShortRowsAndAnEmptyStateAreReadAsEmptyAndNotAllowed()
+    Public Sub ReadingTheCsvFillsShortRowsAndAllowsThisPC()
         File.WriteAllText(CsvPath(), """AA:BB:CC:00:00:01"",""10.9.0.5""" & vbCrLf &
-                                     """AA:BB:CC:00:00:02"",""10.9.0.6"",""pc-b"","""","""","""","""","""",""""" & vbCrLf)
+                                     """AA:BB:CC:00:00:02"",""10.9.0.6"",""pc-b"","""","""","""","""","""",""""" & vbCrLf &
+                                     """" & OwnMAC & """,""10.9.0.1"",""me"","""","""","""","""","""",""0""" & vbCrLf)
         m_ARPList.ReadCSV()
         Dim items = m_ARPList.GetArpList().Cast(Of ARPItem).ToList()
-        Assert.Equal({"AA:BB:CC:00:00:01", "AA:BB:CC:00:00:02"}, items.Select(Function(i) i.MAC))
+        Assert.Equal({"AA:BB:CC:00:00:01", "AA:BB:CC:00:00:02", OwnMAC}, items.Select(Function(i) i.MAC))
         Assert.Equal("", items(0).HostName)
-        Assert.All(items, Sub(i) Assert.Equal(ARPItem.AllowState.NOT_ALLOWED, i.AllowFlg))
+        Assert.Equal({0, 0, 9}, items.Select(Function(i) CInt(i.AllowFlg)))
     End Sub
 End Class

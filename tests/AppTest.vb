@@ -41,13 +41,14 @@ Public MustInherit Class AppTest
     End Sub
 
     ''' <summary>
-    ''' 表示された T の画面に、表示されるたびに一度 action を行う。record なら型名を Shown に残す
+    ''' 表示された T の画面に、表示されるたびに一度 action を行う。record なら型名を Shown に残す。
+    ''' Mono がバルーンの表示に使う画面 (BalloonWindow) は除く
     ''' </summary>
     Protected Sub OnShown(Of T As Form)(ByVal action As Action(Of T), Optional ByVal record As Boolean = True)
         Dim handled As New HashSet(Of Form)
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-                                   For Each f As T In Application.OpenForms.OfType(Of T)().Where(Function(x) x.Visible AndAlso Not handled.Contains(x)).ToList()
+                                   For Each f As T In Application.OpenForms.OfType(Of T)().Where(Function(x) x.Visible AndAlso Not handled.Contains(x) AndAlso x.GetType().Name <> "BalloonWindow").ToList()
                                        ' 閉じた画面 (既定のインスタンスなど) がまた表示されたら、もう一度操作する
                                        Dim hidden As EventHandler = Nothing
                                        hidden = Sub(s, e)
@@ -70,6 +71,11 @@ Public MustInherit Class AppTest
         timer.Start()
     End Sub
 
+    ' 一覧の各行を "|" でつないだ文字列
+    Protected Function GridRows() As List(Of String)
+        Return m_DataGridViewForm.DgvARPList.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) NZ(c.Value)))).ToList()
+    End Function
+
     Protected Function CsvPath() As String
         Return Path.Combine(Folder, "IntraBannin_ARPList.csv")
     End Function
@@ -83,7 +89,11 @@ Public MustInherit Class AppTest
             timer.Dispose()
         Next
         RemoveHandler Application.ThreadException, AddressOf OnThreadException
-        If m_DataGridViewForm IsNot Nothing Then m_DataGridViewForm.Dispose()
+        ' 閉じる時にトレイアイコンを隠す (Mono は NotifyIcon を components で破棄しない)
+        If m_DataGridViewForm IsNot Nothing Then
+            m_DataGridViewForm.Close()
+            m_DataGridViewForm.Dispose()
+        End If
         Directory.Delete(Folder, True)
         If errors.Count > 0 Then Throw New AggregateException(errors)
     End Sub

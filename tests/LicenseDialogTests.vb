@@ -4,30 +4,20 @@ Public Class LicenseDialogTests
     ' 正しいシリアル番号は作らない。空欄、桁数違い、16桁の誤った番号を試す
     Private ReadOnly wrongSerials As String() = {"", "1234-5678", "ABCD.EF01.2345.6789"}
 
+    Private Sub TryWrongSerials(ByVal serialBox As TextBox, ByVal okButton As Button, ByVal closeButton As Button)
+        For Each serial In wrongSerials
+            serialBox.Text = serial
+            okButton.PerformClick()
+        Next
+        closeButton.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub EveryLicenceDialogRefusesWrongAndEmptySerials()
         Dim main = m_DataGridViewForm
-        OnShown(Of frmInputSerial)(Sub(f)
-                                       For Each serial In wrongSerials
-                                           f.TxtInputNum.Text = serial
-                                           f.BtnOk.PerformClick()
-                                       Next
-                                       f.BtnClose.PerformClick()
-                                   End Sub)
-        OnShown(Of SetLicenseProfessional)(Sub(f)
-                                               For Each serial In wrongSerials
-                                                   f.TxtSerial.Text = serial
-                                                   f.BtnOk.PerformClick()
-                                               Next
-                                               f.BtnClose.PerformClick()
-                                           End Sub)
-        OnShown(Of SetLicenseForm)(Sub(f)
-                                       For Each serial In wrongSerials
-                                           f.TxtSerial.Text = serial
-                                           f.OkButton.PerformClick()
-                                       Next
-                                       f.CloseButton.PerformClick()
-                                   End Sub)
+        OnShown(Of frmInputSerial)(Sub(f) TryWrongSerials(f.TxtInputNum, f.BtnOk, f.BtnClose))
+        OnShown(Of SetLicenseProfessional)(Sub(f) TryWrongSerials(f.TxtSerial, f.BtnOk, f.BtnClose))
+        OnShown(Of SetLicenseForm)(Sub(f) TryWrongSerials(f.TxtSerial, f.OkButton, f.CloseButton))
         main.MnuInputSerial.PerformClick()
         main.MnuProfessional.PerformClick()
         main.MnuEnterprise.PerformClick()

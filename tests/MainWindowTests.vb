@@ -3,12 +3,12 @@ Imports System.Reflection
 Public Class MainWindowTests
     Inherits AppTest
 
-    ' 手で書いた IntraBannin_ARPList.csv を読み込んで一覧を開く (3行目はこのパソコン自身)
+    ' 手で書いた IntraBannin_ARPList.csv を読み込んで一覧を開く。開いた時の監視で、3行目に
+    ' このパソコン自身が加わる (テスト用のネットワーク名前空間の ARP テーブルは空)
     Private Function OpenList() As DataGridViewForm
         File.WriteAllText(CsvPath(),
             """AA:BB:CC:00:00:01"",""10.9.0.5"",""pc-a"",""2026/12/01 10:00:00"",""2026/11/30 09:00:00"",""山田"",""03-0000-0000"",""yamada@example.jp"",""0""" & vbCrLf &
-            """AA:BB:CC:00:00:02"",""10.9.0.6"",""pc-b"",""2026/12/01 10:00:00"",""2026/11/30 09:00:00"","""","""","""",""""" & vbCrLf &
-            """" & OwnMAC & """,""10.9.0.1"",""me"",""2026/12/01 10:00:00"",""2026/11/30 09:00:00"","""","""","""",""0""" & vbCrLf,
+            """AA:BB:CC:00:00:02"",""10.9.0.6"",""pc-b"",""2026/12/01 10:00:00"",""2026/11/30 09:00:00"","""","""","""",""""" & vbCrLf,
             Text.Encoding.GetEncoding("Shift_JIS"))
         m_ARPList.ReadCSV()
         m_DataGridViewForm.Show()
@@ -24,10 +24,10 @@ Public Class MainWindowTests
     <Fact>
     Public Sub TheGridShowsTheListInCsvOrder()
         Dim main = OpenList()
-        Dim rows = main.DgvARPList.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) NZ(c.Value)))).ToList()
+        Dim rows = GridRows()
         Assert.Equal({"AA:BB:CC:00:00:01|10.9.0.5|pc-a|2026/12/01 10:00:00|2026/11/30 09:00:00|山田|03-0000-0000|yamada@example.jp|許可しない",
-                      "AA:BB:CC:00:00:02|10.9.0.6|pc-b|2026/12/01 10:00:00|2026/11/30 09:00:00||||許可しない",
-                      OwnMAC & "|10.9.0.1|me|2026/12/01 10:00:00|2026/11/30 09:00:00||||許可する"}, rows)
+                      "AA:BB:CC:00:00:02|10.9.0.6|pc-b|2026/12/01 10:00:00|2026/11/30 09:00:00||||許可しない"}, rows.Take(2))
+        Assert.Matches("^" & OwnMAC & "\|\|" & Net.Dns.GetHostName() & "\|([0-9/]{10} [0-9:]{8})\|\1\|\|\|\|許可する$", rows(2))
         Assert.Equal({"MAC", "IP", "ホスト名", "最終検知時刻", "新規検知時刻", "氏名", "電話番号", "メールアドレス", "接続許可"},
                      main.DgvARPList.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText))
         Assert.True(main.NotifyIcon.Visible)

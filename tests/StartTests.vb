@@ -1,9 +1,14 @@
 Public Class StartTests
     Inherits AppTest
 
+    ' 一覧の画面は Main が作る
+    Public Sub New()
+        m_DataGridViewForm.Dispose()
+        m_DataGridViewForm = Nothing
+    End Sub
+
     <Fact>
     Public Sub CancelOnTheAgreementEndsTheProgram()
-        m_DataGridViewForm = Nothing
         OnShown(Of Form)(Sub(f)
                              If TypeOf f Is frmPermission Then CType(f, frmPermission).BtnCancel.PerformClick() Else f.Close()
                          End Sub)
