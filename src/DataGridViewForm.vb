@@ -55,7 +55,7 @@ Public Class DataGridViewForm
     Private Sub DgvARPList_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvARPList.CellDoubleClick
         If e.RowIndex < 0 Then Exit Sub
         Dim entry As New EntryPC
-        entry.aitem = CType(m_ARPList.GetArpList().Item(RowMAC(e.RowIndex)), ARPItem)
+        entry.aitem = m_ARPList.GetARPItem(RowMAC(e.RowIndex)).Clone()
         entry.ShowDialog()
         If entry.modified Then
             m_ARPList.SetARPItem(entry.aitem)
