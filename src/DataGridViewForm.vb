@@ -14,12 +14,30 @@ Public Class DataGridViewForm
 
     ''' <summary>
     ''' 一覧を ARPList の内容で作り直す。列の順は CSV と同じ (UpdateCell の列番号)
+    ''' 入力中のセルがあれば作り直さない (次の更新で表示する)。選択していたパソコンと現在のセルは MAC で戻す
     ''' </summary>
     Public Sub RefreshGrid()
+        If Me.DgvARPList.IsCurrentCellInEditMode Then Exit Sub
+        Dim SelectedMAC As New ArrayList
+        For Each row As DataGridViewRow In Me.DgvARPList.SelectedRows
+            SelectedMAC.Add(RowMAC(row.Index))
+        Next
+        Dim CurrentMAC As String = ""
+        Dim CurrentColumn As Integer = 0
+        If Me.DgvARPList.CurrentCell IsNot Nothing Then
+            CurrentMAC = RowMAC(Me.DgvARPList.CurrentCell.RowIndex)
+            CurrentColumn = Me.DgvARPList.CurrentCell.ColumnIndex
+        End If
         Me.DgvARPList.Rows.Clear()
         For Each aitem As ARPItem In m_ARPList.GetArpList()
-            Me.DgvARPList.Rows.Add(aitem.MAC, aitem.IpAddress, aitem.HostName, aitem.LastWatchTime, aitem.FirstWatchTime,
-                                   aitem.UserName, aitem.TelNo, aitem.MailAddress, AllowText(aitem.AllowFlg))
+            Dim index As Integer = Me.DgvARPList.Rows.Add(aitem.MAC, aitem.IpAddress, aitem.HostName, aitem.LastWatchTime, aitem.FirstWatchTime,
+                                                          aitem.UserName, aitem.TelNo, aitem.MailAddress, AllowText(aitem.AllowFlg))
+            If aitem.MAC = CurrentMAC Then Me.DgvARPList.CurrentCell = Me.DgvARPList.Rows(index).Cells(CurrentColumn)
+        Next
+        ' 現在のセルがなかった時や、そのパソコンを削除した時は既定の選択のまま
+        If Me.DgvARPList.CurrentCell Is Nothing OrElse RowMAC(Me.DgvARPList.CurrentCell.RowIndex) <> CurrentMAC Then Exit Sub
+        For Each row As DataGridViewRow In Me.DgvARPList.Rows
+            row.Selected = SelectedMAC.Contains(RowMAC(row.Index))
         Next
     End Sub
 
@@ -54,6 +72,8 @@ Public Class DataGridViewForm
 
     Private Sub DgvARPList_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvARPList.CellDoubleClick
         If e.RowIndex < 0 Then Exit Sub
+        ' ダブルクリックで始まったセルの編集を終えてから開く (RefreshGrid は編集中の一覧を作り直さない)
+        Me.DgvARPList.EndEdit()
         Dim entry As New EntryPC
         entry.aitem = m_ARPList.GetARPItem(RowMAC(e.RowIndex)).Clone()
         entry.ShowDialog()
@@ -76,6 +96,7 @@ Public Class DataGridViewForm
     End Function
 
     Private Sub MnuDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuDelete.Click
+        Me.DgvARPList.EndEdit()
         Dim MAClist As New ArrayList
         For Each row As DataGridViewRow In Me.DgvARPList.SelectedRows
             MAClist.Add(RowMAC(row.Index))
@@ -88,6 +109,7 @@ Public Class DataGridViewForm
     End Sub
 
     Private Sub MnuDeleteAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuDeleteAll.Click
+        Me.DgvARPList.EndEdit()
         If Not ConfirmDelete("すべてのパソコンを一覧から削除しますか？") Then Exit Sub
         m_ARPList.ReMoveAll()
         m_ARPList.WriteCSV()

@@ -31,6 +31,8 @@ Public Class MainWindowTests
         Assert.Equal({"MAC", "IP", "ホスト名", "最終検知時刻", "新規検知時刻", "氏名", "電話番号", "メールアドレス", "接続許可"},
                      main.DgvARPList.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText))
         Assert.True(main.NotifyIcon.Visible)
+        ' 選択を戻すパソコンがなければ、既定どおり1行目を選択する
+        Assert.True(main.DgvARPList.Rows(0).Selected)
     End Sub
 
     <Fact>
@@ -51,19 +53,26 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub EditingACellInTheGridIsSavedToTheCsv()
+    Public Sub EditingACellInTheGridIsSavedToTheCsvAndAWatchPassLeavesTheEditAlone()
         Dim main = OpenList()
         Dim grid = main.DgvARPList
         grid.CurrentCell = grid.Rows(1).Cells(main.ColUserName.Index)
         grid.BeginEdit(True)
-        grid.EditingControl.Text = "鈴木"
+        grid.EditingControl.Text = "鈴"
+        ' 入力の途中で監視が来ても、入力は続けられる
+        Call New WatchPC().Watch()
+        Assert.True(grid.IsCurrentCellInEditMode)
+        grid.EditingControl.Text &= "木"
         grid.EndEdit()
         Assert.Contains("""AA:BB:CC:00:00:02"",""10.9.0.6"",""pc-b"",""2026/12/01 10:00:00"",""2026/11/30 09:00:00"",""鈴木"",""""", CsvText())
         Assert.Equal("鈴木", ReadAgain().GetARPItem("AA:BB:CC:00:00:02").UserName)
     End Sub
 
+    ' 電話番号のセルのダブルクリック。2回目のクリックでセルの編集が始まる
     Private Sub DoubleClickRow(ByVal grid As DataGridView, ByVal row As Integer)
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, row)})
+        grid.CurrentCell = grid.Rows(row).Cells(6)
+        grid.BeginEdit(True)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(6, row)})
     End Sub
 
     <Fact>
@@ -91,7 +100,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub DeleteRemovesTheSelectedRowsOnlyAfterOK()
+    Public Sub DeleteRemovesTheSelectedRowsOnlyAfterOKEvenAfterAWatchPass()
         Dim main = OpenList()
         Dim answers As New Queue(Of Boolean)({False, True, True})
         Dim textButtons As New List(Of Boolean)
@@ -99,14 +108,18 @@ Public Class MainWindowTests
                                   textButtons.Add(f.BtnTxt.Visible)
                                   If answers.Dequeue() Then f.BtnOk.PerformClick() Else f.BtnCancel.PerformClick()
                               End Sub)
-        main.DgvARPList.ClearSelection()
-        main.DgvARPList.Rows(1).Selected = True
+        main.DgvARPList.CurrentCell = main.DgvARPList.Rows(1).Cells(main.ColUserName.Index)
+        main.DgvARPList.Rows(2).Selected = True
+        ' 監視が一覧を作り直しても、選んだパソコンを削除する。入力中のセルがあっても一覧から消す
+        Call New WatchPC().Watch()
+        Assert.True(main.DgvARPList.BeginEdit(True))
         main.MnuDelete.PerformClick()
         Assert.Contains("AA:BB:CC:00:00:02", CsvText())
         main.MnuDelete.PerformClick()
-        Assert.DoesNotContain("AA:BB:CC:00:00:02", CsvText())
-        Assert.Equal({"AA:BB:CC:00:00:01", OwnMAC}, ReadAgain().GetArpList().Cast(Of ARPItem).Select(Function(i) i.MAC))
-        Assert.Equal(2, main.DgvARPList.Rows.Count)
+        Assert.Equal({"AA:BB:CC:00:00:01"}, ReadAgain().GetArpList().Cast(Of ARPItem).Select(Function(i) i.MAC))
+        Assert.Equal(1, main.DgvARPList.Rows.Count)
+        main.DgvARPList.CurrentCell = main.DgvARPList.Rows(0).Cells(main.ColUserName.Index)
+        main.DgvARPList.BeginEdit(True)
         main.MnuDeleteAll.PerformClick()
         Assert.Equal("", CsvText())
         Assert.Equal(0, main.DgvARPList.Rows.Count)
