@@ -18,10 +18,7 @@ Public Class DataGridViewForm
     ''' </summary>
     Public Sub RefreshGrid()
         If Me.DgvARPList.IsCurrentCellInEditMode Then Exit Sub
-        Dim SelectedMAC As New ArrayList
-        For Each row As DataGridViewRow In Me.DgvARPList.SelectedRows
-            SelectedMAC.Add(RowMAC(row.Index))
-        Next
+        Dim MAClist As ArrayList = SelectedMACList()
         Dim CurrentMAC As String = ""
         Dim CurrentColumn As Integer = 0
         If Me.DgvARPList.CurrentCell IsNot Nothing Then
@@ -37,7 +34,7 @@ Public Class DataGridViewForm
         ' 現在のセルがなかった時や、そのパソコンを削除した時は既定の選択のまま
         If Me.DgvARPList.CurrentCell Is Nothing OrElse RowMAC(Me.DgvARPList.CurrentCell.RowIndex) <> CurrentMAC Then Exit Sub
         For Each row As DataGridViewRow In Me.DgvARPList.Rows
-            row.Selected = SelectedMAC.Contains(RowMAC(row.Index))
+            row.Selected = MAClist.Contains(RowMAC(row.Index))
         Next
     End Sub
 
@@ -63,6 +60,14 @@ Public Class DataGridViewForm
 
     Private Function RowMAC(ByVal rowIndex As Integer) As String
         Return NZ(Me.DgvARPList.Rows(rowIndex).Cells(Me.ColMAC.Index).Value)
+    End Function
+
+    ' 選択した行の MAC
+    Private Function SelectedMACList() As ArrayList
+        SelectedMACList = New ArrayList
+        For Each row As DataGridViewRow In Me.DgvARPList.SelectedRows
+            SelectedMACList.Add(RowMAC(row.Index))
+        Next
     End Function
 
     Private Sub DgvARPList_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvARPList.CellEndEdit
@@ -97,10 +102,7 @@ Public Class DataGridViewForm
 
     Private Sub MnuDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuDelete.Click
         Me.DgvARPList.EndEdit()
-        Dim MAClist As New ArrayList
-        For Each row As DataGridViewRow In Me.DgvARPList.SelectedRows
-            MAClist.Add(RowMAC(row.Index))
-        Next
+        Dim MAClist As ArrayList = SelectedMACList()
         If MAClist.Count = 0 Then Exit Sub
         If Not ConfirmDelete("選択したパソコンを一覧から削除しますか？") Then Exit Sub
         m_ARPList.ReMoveARPITEM(MAClist)
