@@ -73,9 +73,10 @@ Public Class ARPList
 
             Else
                 ' An unchanged LastWatchTime means nothing is updated, not even the IP or host
-                ' name. Exit Try still runs Finally, so the mutex is released.
+                ' name, and the stored state is returned. Return still runs Finally, so the mutex
+                ' is released.
                 If ARPItem.LastWatchTime = LastWatchTime Then
-                    Exit Try
+                    Return ARPItem.AllowFlg
                 End If
             End If
             ARPItem.LastWatchTime = LastWatchTime
@@ -134,6 +135,7 @@ Public Class ARPList
             If NewItem Then ARPItem = New ARPItem
             ARPItem.MAC = MAC
             ARPItem.IpAddress = IpAddress
+            ARPItem.LastWatchTime = LastWatchTime
             ARPItem.FirstWatchTime = FirstWatchTime
             ARPItem.HostName = HostName
             ARPItem.UserName = UserName
@@ -241,6 +243,8 @@ Public Class ARPList
                 rowlist = CSVReader.ReadLine
                 ' Exit Sub still runs Finally, which releases the mutex and closes the reader.
                 If rowlist Is Nothing Then Exit Sub
+                ' A blank line holds no PC.
+                If rowlist.Count = 0 Then Continue While
                 Dim ARPItem As New ARPItem
                 ARPItem.MAC = ParseArrayList(rowlist, 0)
                 ARPItem.IpAddress = ParseArrayList(rowlist, 1)
@@ -522,7 +526,7 @@ Public Class CSVReader
                 Else
                     lineArray.Add(fieldBuf.ToString)
                 End If
-            ElseIf line(line.Length - 1).ToString.Equals(",") Then
+            ElseIf line.Length > 0 AndAlso line(line.Length - 1).ToString.Equals(",") Then
                 lineArray.Add("")
             End If
             Return lineArray
