@@ -96,8 +96,10 @@ Public Class DeviceSelect
             End If
 
         Next
-        ' Falls back to the first listed adapter when the saved IP matched none.
-        If listDevice.SelectedIndex < 0 Then listDevice.SelectedIndex = 0
+        ' Falls back to the first listed adapter when the saved IP matched none. When no adapter
+        ' has an IP address nothing is listed, and OK stays disabled.
+        If listDevice.SelectedIndex < 0 And listDevice.Items.Count > 0 Then listDevice.SelectedIndex = 0
+        btnOK.Enabled = (listDevice.Items.Count > 0)
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click

@@ -20,4 +20,22 @@ Public Class DeviceSelectTests
         Assert.Matches("^([0-9A-F]{2}:){5}[0-9A-F]{2}$", saved.MyMacAddress)
         Assert.True(New DeviceSelect().CheckDevice())
     End Sub
+
+    ' どのアダプタにも IPv4 アドレスがなければ何も並ばず、OK は押せない (tests/run がこのテストだけを
+    ' そういう名前空間で実行する)
+    <Fact, Trait("LAN", "noip")>
+    Public Sub WithNoAdapterAddressNothingIsListedAndOKDoesNothing()
+        Assert.NotEmpty(m_NetDevice.DeviceList())
+        Dim listed As New List(Of Integer)
+        OnShown(Of DeviceSelect)(Sub(f)
+                                     listed.Add(f.listDevice.Items.Count)
+                                     f.btnOK.PerformClick()
+                                     f.btnClose.PerformClick()
+                                 End Sub)
+        Dim device As New DeviceSelect
+        device.ShowDialog()
+        Assert.Equal({0}, listed)
+        Assert.Equal("", device.selectedDeviceIP)
+        Assert.False(File.Exists(Path.Combine(Folder, "IntraBannin_Environment.xml")))
+    End Sub
 End Class
