@@ -6,7 +6,7 @@ Imports System.Text
 Imports System.Security.Cryptography
 <Serializable()>
 Public Class ARPList
-    Public Sub ReMoveAll()
+    Public Sub RemoveAll()
         Me.m_Mutex.WaitOne()
         Try
             Me.m_ARPItemCol.Clear()
@@ -20,7 +20,7 @@ Public Class ARPList
     ''' COL.Remove throws for an unknown MAC. The exception is logged and the remaining MACs in the
     ''' list are not removed.
     ''' </summary>
-    Public Sub ReMoveARPITEM(ByVal MAClist As ArrayList)
+    Public Sub RemoveARPItem(ByVal MAClist As ArrayList)
         Me.m_Mutex.WaitOne()
         Try
             Dim index As Integer
@@ -437,7 +437,7 @@ Public Class COL
         Return Me._Vals.GetEnumerator()
     End Function
 #End Region
-#Region " Memberier "
+#Region " Member "
     'フィールドも作る
     Private _Keys As ArrayList = New ArrayList
     Private _Vals As ArrayList = New ArrayList

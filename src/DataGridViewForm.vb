@@ -105,7 +105,7 @@ Public Class DataGridViewForm
         Dim MAClist As ArrayList = SelectedMACList()
         If MAClist.Count = 0 Then Exit Sub
         If Not ConfirmDelete("選択したパソコンを一覧から削除しますか？") Then Exit Sub
-        m_ARPList.ReMoveARPITEM(MAClist)
+        m_ARPList.RemoveARPItem(MAClist)
         m_ARPList.WriteCSV()
         Me.RefreshGrid()
     End Sub
@@ -113,7 +113,7 @@ Public Class DataGridViewForm
     Private Sub MnuDeleteAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuDeleteAll.Click
         Me.DgvARPList.EndEdit()
         If Not ConfirmDelete("すべてのパソコンを一覧から削除しますか？") Then Exit Sub
-        m_ARPList.ReMoveAll()
+        m_ARPList.RemoveAll()
         m_ARPList.WriteCSV()
         Me.RefreshGrid()
     End Sub

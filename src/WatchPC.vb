@@ -40,7 +40,7 @@ Public Class WatchPC
             ' 見出しや未解決 (incomplete) の行は読み飛ばす
             If Not m.Success Then Continue For
             Dim MAC As String = m.Groups(2).Value.Replace("-", ":").ToUpper()
-            If MAC = WatchPCConst.WATCH_PC_BROADCACT_MAC Or MAC = WatchPCConst.WATCH_PC_ERR_MAC Then Continue For
+            If MAC = WatchPCConst.WATCH_PC_BROADCAST_MAC Or MAC = WatchPCConst.WATCH_PC_ERR_MAC Then Continue For
             Dim IpAddress As String = m.Groups(1).Value
             m_ARPList.SetARPItem(MAC, IpAddress, GetHostName(IpAddress), WatchTime, ARPItem.AllowState.NOT_ALLOWED)
         Next
@@ -52,12 +52,12 @@ Public Class WatchPC
         m_DataGridViewForm.RefreshGrid()
     End Sub
 
-    ' 名前が引けない場合は WATCH_PC_UNDENTIFIED (SetARPItem は既存のホスト名を上書きしない)
+    ' 名前が引けない場合は WATCH_PC_UNIDENTIFIED (SetARPItem は既存のホスト名を上書きしない)
     Private Function GetHostName(ByVal IpAddress As String) As String
         Try
             Return Dns.GetHostEntry(IpAddress).HostName
         Catch ex As Exception
-            Return WatchPCConst.WATCH_PC_UNDENTIFIED
+            Return WatchPCConst.WATCH_PC_UNIDENTIFIED
         End Try
     End Function
 End Class

@@ -23,7 +23,7 @@ Public Class frmHelp
         Me.Close()
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, _
+    Private Sub LinkLabel_LinkClicked(ByVal sender As System.Object, _
             ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) _
             Handles LinkLabel.LinkClicked
         System.Diagnostics.Process.Start("http://www.vendor.example/intra-bannin/")

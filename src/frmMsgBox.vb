@@ -1,6 +1,6 @@
 Public Class frmMsgBox
     Private Sub frmMsgBox_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Rows As Integer = RowsCout(Me.Message.Text)
+        Dim Rows As Integer = RowsCount(Me.Message.Text)
         ' 13 pixels per line plus 110; three lines give 149.
         Me.Height = (Rows * 13) + 110
         If Me.BtnTxt.Visible Then
@@ -41,9 +41,9 @@ Public Class frmMsgBox
         Me.Close()
     End Sub
 
-    Private Function RowsCout(ByVal msg As String) As Integer
+    Private Function RowsCount(ByVal msg As String) As Integer
         ' Only CRLF counts; empty text still gives one line.
         Dim Buf() As String = Split(msg, vbCrLf)
-        RowsCout = Buf.Length
+        RowsCount = Buf.Length
     End Function
 End Class

@@ -48,7 +48,7 @@ Public Class WatchPCTests
         ' このパソコン自身は開いた時の監視で加わっている
         Assert.Matches("^" & OwnMAC & "\|\|" & Net.Dns.GetHostName() & "\|" & now & "\|[0-9/ :]{19}\|\|\|\|許可する$", rows(0))
         Assert.Equal({"02:00:00:00:02:02|10.210.0.2|pc-two|" & now & "|" & now & "||||許可しない",
-                      "02:00:00:00:02:03|10.210.0.3|" & WatchPCConst.WATCH_PC_UNDENTIFIED & "|" & now & "|" & now & "||||許可しない"}, rows.Skip(1))
+                      "02:00:00:00:02:03|10.210.0.3|" & WatchPCConst.WATCH_PC_UNIDENTIFIED & "|" & now & "|" & now & "||||許可しない"}, rows.Skip(1))
         Dim saved As New ARPList
         saved.ReadCSV()
         Assert.Equal(3, saved.GetArpList().Count)
