@@ -23,10 +23,7 @@ Public Class ARPList
     Public Sub RemoveARPItem(ByVal MAClist As ArrayList)
         Me.m_Mutex.WaitOne()
         Try
-            Dim index As Integer
             For Each MAC As String In MAClist
-
-                index = Me.m_ARPItemCol.IndexOfKey(MAC)
                 Me.m_ARPItemCol.Remove(MAC)
             Next
         Catch ex As Exception
@@ -87,7 +84,7 @@ Public Class ARPList
             ARPItem.MAC = MAC
             ARPItem.IpAddress = IpAddress
             ' ホスト名が不明の場合は更新しない
-            If HostName <> "--------" Then
+            If HostName <> WatchPCConst.WATCH_PC_UNIDENTIFIED Then
                 ARPItem.HostName = HostName
             Else
                 If ARPItem.HostName = "" Then
@@ -256,10 +253,10 @@ Public Class ARPList
                 ARPItem.MailAddress = ParseArrayList(rowlist, 7)
                 Dim str As String = ParseArrayList(rowlist, 8)
                 ' An empty state column is read as 0.
-                If str.Length = 0 Then str = CStr(0)
+                If str.Length = 0 Then str = CStr(ARPItem.AllowState.NOT_ALLOWED)
                 ' When StopMeFlg is true for this MAC and the stored state is 0, the state is read
                 ' as 9.
-                If MainModule.m_DataGridViewForm.StopMeFlg(ARPItem.MAC) And str = 0 Then str = CStr(9)
+                If MainModule.m_DataGridViewForm.StopMeFlg(ARPItem.MAC) And str = ARPItem.AllowState.NOT_ALLOWED Then str = CStr(ARPItem.AllowState.ALLOWED)
                 ARPItem.AllowFlg = CType(CInt(str), ARPItem.AllowState)
                 ' A repeated MAC in the file is added a second time. Lookups by key then find only
                 ' the first entry.

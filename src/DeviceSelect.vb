@@ -75,13 +75,9 @@ Public Class DeviceSelect
 
         For Each itm As NetDevice.DeviceItem In m_NetDevice.DeviceList
             Dim strIp As String
-            Dim strMac As String
-            Dim strName As String
             Dim strDeviceDesc As String
             strIp = itm.IpAddress
-            strMac = itm.MacAddress
             If strIp.Length > 0 Then
-                strName = itm.Name
                 strDeviceDesc = itm.Description
                 Dim strComboBoxItem As String = strIp & " : " & strDeviceDesc
                 Me.listDevice.Items.Add(strComboBoxItem)
